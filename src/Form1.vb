@@ -267,6 +267,20 @@ Public Class Form1
         AppInfo.ShowDialog()
     End Sub
 
+    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
+        ' The newest version's number is read as plain text from the address UpdateUrl in App.config.
+        Try
+            Dim neueVersion As String = New WebClient().DownloadString(System.Configuration.ConfigurationManager.AppSettings("UpdateUrl")).Trim()
+            If New Version(neueVersion) > New Version(Application.ProductVersion) Then
+                StatusBar1.Panels(2).Text = "Neue Version " & neueVersion & " ist verfügbar!"
+            Else
+                StatusBar1.Panels(2).Text = "Version " & Application.ProductVersion & " ist die neueste Version"
+            End If
+        Catch exc As Exception
+            MessageBox.Show(exc.Message, " Update nicht möglich ", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+        End Try
+    End Sub
+
     Public Shared Function PrevInstance() As Process
         Dim current As Process = System.Diagnostics.Process.GetCurrentProcess()
         Dim processes As Process()
