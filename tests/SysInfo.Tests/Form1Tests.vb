@@ -96,7 +96,7 @@ Public Class Form1Tests
                     context.Response.Close()
                 End Sub)
             form.MenuItem10.PerformClick()
-            server.Wait()
+            server.Wait(10000)
             Return form.StatusBar1.Panels(2).Text
         End Using
     End Function
