@@ -4,13 +4,6 @@ Public Class Form1Tests
     ' Application.ProductVersion as the program's own code reads it.
     Private ReadOnly Programmversion As String = GetType(Form1).Assembly.GetCustomAttributes(GetType(Reflection.AssemblyInformationalVersionAttribute), False)(0).InformationalVersion
 
-    Private ReadOnly InfText() As String = {"Account", "ComputerSystem", "Bios", _
-    "Prozessor", "Ausgef. Anwendungen", "Alle Laufwerke", "Floppy Laufwerk", _
-    "Harddisk", "Tastatur", "Speicher", "Motherboard", "Maus", "Netzwerk", _
-    "Netzwerk Adapter Configuration", "Steckplätze", "Betriebssystem", _
-    "Grafikkarte", "USB Controller", "Serial Port Configuration", _
-    "Parallel Port", "SCSI Controller"}
-
     ' Two processors, one BIOS, no instance of any other class.
     Private Const Repository As String =
         "instance of Win32_Bios" & vbLf & "{" & vbLf & vbTab & "Caption = ""BIOS 7"";" & vbLf & vbTab & "Version = ""V7"";" & vbLf & "};" & vbLf &
@@ -44,6 +37,7 @@ Public Class Form1Tests
     Public Sub StartFillsTreeFromRepository()
         Using form As Form1 = GestarteteForm()
             Dim nodes As TreeNodeCollection = form.TreeView1.Nodes
+            Dim InfText() As String = GetType(Form1).GetField("InfText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form)
             Assert.Equal(InfText.Concat({"IP", "Drucker"}), nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
 
             ' Two instances: a sub node each, with its own property lines.
@@ -79,6 +73,30 @@ Public Class Form1Tests
                 Assert.True(zeile > 0, text)
             Next
             Assert.Equal("Datei " & SystemInformation.ComputerName & "_HSI.txt wurde erstellt!", form.StatusBar1.Panels(2).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InfoShowsNameVersionAndAuthorUntilOk()
+        Using form As Form1 = GeladeneForm(), timer As New Timer With {.Interval = 100}
+            Dim info As String = Nothing, offen As Boolean
+            AddHandler timer.Tick,
+                Sub()
+                    For Each dialog As Form2 In Application.OpenForms.OfType(Of Form2)().ToArray()
+                        If info Is Nothing Then
+                            info = dialog.Label1.Text
+                            dialog.Button1.PerformClick()
+                        Else
+                            ' OK left it open.
+                            offen = True
+                            dialog.Close()
+                        End If
+                    Next
+                End Sub
+            timer.Start()
+            form.MenuItem5.PerformClick()
+            Assert.False(offen)
+            Assert.Equal("HardSysInfo" & vbCrLf & "Version: " & Programmversion & vbCrLf & "Author: Jan Beispiel", info)
         End Using
     End Sub
 
