@@ -71,12 +71,13 @@ Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' The timer ticks every 1000 ms and refreshes the date and time panels.
+    ''' The timer ticks every 1000 ms on the form's thread and refreshes the date and time panels.
     ''' </summary>
     Private Sub CreateTimer()
         ' StatusBar mit Datum und Zeit
         Dim StatusBarTimer As New System.Timers.Timer()
         StatusBarTimer.Interval = 1000
+        StatusBarTimer.SynchronizingObject = Me
         StatusBarTimer.Enabled = True
         AddHandler StatusBarTimer.Elapsed, AddressOf Timer1_Elapsed
     End Sub

@@ -34,6 +34,25 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub ClockTicksOnFormThread()
+        ' A tick from another thread now throws instead of setting the panels.
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            Using form As Form1 = GeladeneForm()
+                form.StatusBar1.Panels(1).Text = ""
+                Dim ende As Date = Now.AddSeconds(2.5)
+                Do While Now < ende
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                Loop
+                Assert.InRange(CDate(form.StatusBar1.Panels(1).Text), TimeOfDay.AddSeconds(-5), TimeOfDay)
+            End Using
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub StartFillsTreeFromRepository()
         Using form As Form1 = GestarteteForm()
             Dim nodes As TreeNodeCollection = form.TreeView1.Nodes
