@@ -100,7 +100,7 @@ Public Class Form1
         ' Errors are suppressed only around connecting to WMI. On Error GoTo 0 restores normal
         ' errors, so a failing query later raises.
         On Error Resume Next
-        Dim objApple = GetObject("winmgmts:")
+        objWMIService = GetObject("winmgmts:")
         If Err.Number <> 0 Then
             MsgBox("WMI ist nich Aktiv!")
             Exit Sub
@@ -115,10 +115,10 @@ Public Class Form1
             Me.ProgressBar1.Value = Wert
             StatusBar1.Panels(2).Text = Inf(Wert)
 
-            objApple = GetObject("winmgmts:")
+            objWMIService = GetObject("winmgmts:")
             NodeInf = TreeView1.Nodes.Add(InfText(Wert))
 
-            colItems = objApple.ExecQuery _
+            colItems = objWMIService.ExecQuery _
                 ("select * from Win32_" & Inf(Wert))
 
             ' CaptionInfo returns the captions followed by " ; ; ; ; " and the instance count, so
@@ -214,9 +214,9 @@ Public Class Form1
         Dim somearr() As String
         Dim asum1() As String
         Dim fubu As Object
-        Dim objApple = GetObject("winmgmts:")
+        objWMIService = GetObject("winmgmts:")
 
-        colItems01 = objApple.ExecQuery("select * from Win32_" & Inf(df))
+        colItems01 = objWMIService.ExecQuery("select * from Win32_" & Inf(df))
         For Each objItem In colItems01
 
             zaehler = 0
