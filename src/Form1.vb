@@ -206,17 +206,17 @@ Public Class Form1
         MenuItem6.Enabled = True
         NotifyIcon1.Visible = True
     End Sub
-    Function CaptionInfo(ByVal df As String) As String
+    Function CaptionInfo(ByVal Wert As Integer) As String
         Dim strProzess As String
         Dim zaehler As Integer = 0
         Dim objItem, objwmiCap, colItems01, objWMIService As Object
         Dim strTab As String = vbTab
         Dim somearr() As String
         Dim asum1() As String
-        Dim fubu As Object
+        Dim captions As Object
         objWMIService = GetObject("winmgmts:")
 
-        colItems01 = objWMIService.ExecQuery("select * from Win32_" & Inf(df))
+        colItems01 = objWMIService.ExecQuery("select * from Win32_" & Inf(Wert))
         For Each objItem In colItems01
 
             zaehler = 0
@@ -235,7 +235,7 @@ Public Class Form1
                     Case "instanc"
                         objwmiCap = objwmiCap + 1
                     Case "Caption"
-                        fubu &= asum1(1)
+                        captions &= asum1(1)
                 End Select
 
             Next
@@ -243,7 +243,7 @@ Public Class Form1
 
         Next
 
-        CaptionInfo = fubu & " ; ; ; ; " & objwmiCap
+        CaptionInfo = captions & " ; ; ; ; " & objwmiCap
 
     End Function
 
