@@ -151,7 +151,7 @@ Public Class Form1
                 'ProgressBarAnzahl
                 ProgressBar2.Maximum = somearr.Length + 1
                 For zaehler = 0 To somearr.Length - 1
-                    NodeInf.Nodes.Add(Trim(Strings.Left(somearr(zaehler), Len(somearr(zaehler)) - 1)).ToString)
+                    NodeInf.Nodes.Add(Trim(Strings.Left(somearr(zaehler), Len(somearr(zaehler)) - 1)))
                     ProgressBar2.Value = zaehler + 1
                 Next
 
@@ -184,7 +184,7 @@ Public Class Form1
         StatusBar1.Panels(2).Text = "Drucker"
 
         For Each strDrucker In System.Drawing.Printing.PrinterSettings.InstalledPrinters
-            NodePDruck.Nodes.Add(strDrucker.ToString)
+            NodePDruck.Nodes.Add(strDrucker)
         Next
 
         '____________________________________________________________________
@@ -228,7 +228,7 @@ Public Class Form1
             somearr(somearr.Length - 1) = Mid(somearr(somearr.Length - 1), 1, Len(somearr(somearr.Length - 1)) - 3)
             'Ergebnis in Arrays übertragen
             For zaehler = 0 To somearr.Length - 1
-                asum1 = Split(Trim(Strings.Left(somearr(zaehler), Len(somearr(zaehler)) - 1)).ToString(), "=")
+                asum1 = Split(Trim(Strings.Left(somearr(zaehler), Len(somearr(zaehler)) - 1)), "=")
                 ' The MOF text of each object begins with an "instance of ..." header, so counting
                 ' "instanc" prefixes gives the number of objects the query returned.
                 Select Case Mid(Trim(asum1(0)), 1, 7)
@@ -450,8 +450,7 @@ Public Class Form1
         Try
             Process.Start("notepad.exe", DatOpen)
         Catch exc As Exception
-            Dim str = exc.Message
-            MessageBox.Show(str, " Notepad.exe ist nicht vorhanden ", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            MessageBox.Show(exc.Message, " Notepad.exe ist nicht vorhanden ", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         End Try
     End Sub
 
