@@ -89,11 +89,10 @@ Public Class Form1
         End With
     End Sub
     Sub SystemInfo()
-        Dim strProzess As String
         Dim strDrucker As String
         Dim ad() As IPAddress
         Dim Wert As Integer = 0
-        Dim objItem01, objwmi01, colItems, objWMIService As Object
+        Dim objItem01, colItems, objWMIService As Object
         Dim NodeInf As TreeNode
         ' Handling of System properties
         Dim strTab As String = vbTab
@@ -165,7 +164,6 @@ Public Class Form1
 
         Next
 
-        objwmi01 = Nothing
         objItem01 = Nothing
 
         ' IP
@@ -207,7 +205,6 @@ Public Class Form1
         NotifyIcon1.Visible = True
     End Sub
     Function CaptionInfo(ByVal Wert As Integer) As String
-        Dim strProzess As String
         Dim zaehler As Integer = 0
         Dim objItem, objwmiCap, colItems01, objWMIService As Object
         Dim strTab As String = vbTab
@@ -313,7 +310,6 @@ Public Class Form1
         Dim fs As New FileStream(s & ComputerName & "_HSI.txt", FileMode.Create)
         ' StreamWriter-Objekt erzeugen, siehe MSDN
         Dim sr As New StreamWriter(fs)
-        Dim nextIndex As Integer = 0
 
         Sr.WriteLine(" ")
         Sr.WriteLine(" " & "Daten aus HardSysInfo --> Author: Jan Beispiel")
