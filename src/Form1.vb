@@ -309,21 +309,21 @@ Public Class Form1
         ' FileStream-Objekt erzeugen (Datei wird dabei geöffnet)
         Dim fs As New FileStream(s & ComputerName & "_HSI.txt", FileMode.Create)
         ' StreamWriter-Objekt erzeugen, siehe MSDN
-        Dim sr As New StreamWriter(fs)
+        Dim sw As New StreamWriter(fs)
 
-        Sr.WriteLine(" ")
-        Sr.WriteLine(" " & "Daten aus HardSysInfo --> Author: Jan Beispiel")
-        Sr.WriteLine(" " & "HardSysInfo Version " & Application.ProductVersion)
+        sw.WriteLine(" ")
+        sw.WriteLine(" " & "Daten aus HardSysInfo --> Author: Jan Beispiel")
+        sw.WriteLine(" " & "HardSysInfo Version " & Application.ProductVersion)
         'vom User
-        Sr.WriteLine(" ")
-        Sr.WriteLine("    " & "VirtualScreen  " & VirtualScreen)
-        Sr.WriteLine("    " & "ComputerName   " & ComputerName)
-        Sr.WriteLine("    " & "UserDomainName " & UserDomainName)
-        Sr.WriteLine("    " & "UserName       " & UserName)
+        sw.WriteLine(" ")
+        sw.WriteLine("    " & "VirtualScreen  " & VirtualScreen)
+        sw.WriteLine("    " & "ComputerName   " & ComputerName)
+        sw.WriteLine("    " & "UserDomainName " & UserDomainName)
+        sw.WriteLine("    " & "UserName       " & UserName)
         'Datum und Zeit
-        Sr.WriteLine(" ")
-        Sr.WriteLine(" ------------ Beginn " & "------------")
-        Sr.WriteLine(" " & Today & "     " & TimeOfDay)
+        sw.WriteLine(" ")
+        sw.WriteLine(" ------------ Beginn " & "------------")
+        sw.WriteLine(" " & Today & "     " & TimeOfDay)
 
         Dim i As Integer
         Dim Leerz1, Leerz3 As String
@@ -338,11 +338,11 @@ Public Class Form1
                     "Grafikkarte", "USB Controller", "IP", "Bios", "Ausgef. Anwendungen", "Drucker", _
                     "Serial Port Configuration", "Parallel Port", "SCSI Controller"
 
-                    Sr.WriteLine(" ")
-                    Sr.WriteLine(" " & "-------------------------------------------")
-                    Sr.WriteLine(" " & "+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+")
-                    Sr.WriteLine(" " & "-------------------------------------------")
-                    Sr.WriteLine(" ")
+                    sw.WriteLine(" ")
+                    sw.WriteLine(" " & "-------------------------------------------")
+                    sw.WriteLine(" " & "+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+-+")
+                    sw.WriteLine(" " & "-------------------------------------------")
+                    sw.WriteLine(" ")
                     Leerz1 = "   "
                 Case Else
 
@@ -363,23 +363,23 @@ Public Class Form1
                 ss(0) = "ParallelPort" Or ss(0) = "VideoController" Or ss(0) = "Process" Or _
                 ss(0) = "Account" Or ss(0) = "USBController" Then
 
-                Sr.WriteLine("   " & "~~~~~~~~~~~~~~~~~~~~~~~~")
+                sw.WriteLine("   " & "~~~~~~~~~~~~~~~~~~~~~~~~")
 
-                Sr.WriteLine(" ")
+                sw.WriteLine(" ")
                 Leerz3 = "      "
             Else
                 Leerz3 = ""
 
             End If
 
-            Sr.WriteLine(Leerz1 & Leerz3 & "  " & MyArray(i))
+            sw.WriteLine(Leerz1 & Leerz3 & "  " & MyArray(i))
 
         Next
 
-        Sr.WriteLine(" ")
-        Sr.WriteLine(" ------------ Ende " & "------------")
+        sw.WriteLine(" ")
+        sw.WriteLine(" ------------ Ende " & "------------")
         ' StreamWriter schließen
-        Sr.Close()
+        sw.Close()
         StatusBar1.Panels(2).Text = "Datei " & ComputerName & "_HSI.txt wurde erstellt!"
         MenuItem6.Enabled = True
 
