@@ -79,9 +79,9 @@ Public Class Form1
         StatusBarTimer.Interval = 1000
         StatusBarTimer.SynchronizingObject = Me
         StatusBarTimer.Enabled = True
-        AddHandler StatusBarTimer.Elapsed, AddressOf Timer1_Elapsed
+        AddHandler StatusBarTimer.Elapsed, AddressOf StatusBarTimer_Elapsed
     End Sub
-    Private Sub Timer1_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub StatusBarTimer_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs)
         ' StatusBar mit Datum und Zeit
         With StatusBar1
             .Panels(0).Text = Today
